@@ -77,7 +77,7 @@ Public Class Form1
     Public Sub New()
         ' Value 11 makes WebBrowser controls in this exe use IE11 mode. It is written before
         ' InitializeComponent creates them.
-        Dim MyRegKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION\", True)
+        Dim MyRegKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION\")
         'the name appears to need to be the name of the process starting the browser.
         MyRegKey.SetValue(Process.GetCurrentProcess.ProcessName & ".exe", 11)
         MyRegKey.Close()
@@ -145,7 +145,7 @@ Public Class Form1
                     GetWindowRect(equipWin, MessageRect)
                     ' The tall panel keeps the docked window from being cut off by its panel. The
                     ' tab page still limits what is visible.
-                    Panel4.Height = 50000
+                    Panel4.Height = 32767
                     Continue Do
                 End If
 
@@ -157,7 +157,7 @@ Public Class Form1
                     SetParent(invWin, Panel5.Handle)
                     SetWindowLong(invWin, -16, &H10000000)
                     GetWindowRect(invWin, MessageRect)
-                    Panel5.Height = 50000
+                    Panel5.Height = 32767
                     Continue Do
                 End If
 
@@ -169,7 +169,7 @@ Public Class Form1
                     SetParent(lagWin, Panel7.Handle)
                     SetWindowLong(lagWin, -16, &H10000000)
                     GetWindowRect(lagWin, MessageRect)
-                    Panel7.Height = 50000
+                    Panel7.Height = 32767
                     Continue Do
                 End If
 
@@ -181,7 +181,7 @@ Public Class Form1
                     SetParent(graphWin, Panel6.Handle)
                     SetWindowLong(graphWin, -16, &H10000000)
                     GetWindowRect(graphWin, MessageRect)
-                    Panel6.Height = 50000
+                    Panel6.Height = 32767
                     Continue Do
                 End If
 
@@ -193,7 +193,7 @@ Public Class Form1
                     SetParent(charWin, Panel8.Handle)
                     SetWindowLong(charWin, -16, &H10000000)
                     GetWindowRect(charWin, MessageRect)
-                    Panel8.Height = 50000
+                    Panel8.Height = 32767
                     Continue Do
                 End If
 
@@ -212,11 +212,11 @@ Public Class Form1
         ' 150-pixel strip. With TabControl2.Top 170, TabControl1.Height 176 and a window 600 high,
         ' Top = -600 + 170 - 26 = -456.
         Panel2.Top = -(MessageRect.Bottom - MessageRect.Top) + TabControl2.Top - (TabControl1.Height - 150)
-        Panel2.Height = 50000
+        Panel2.Height = 32767
         MainRect = New Rect
         GetWindowRect(chatWin, chatRect)
         Panel3.Top = -(chatRect.Bottom - chatRect.Top) + TabControl2.Top - (TabControl1.Height - 150)
-        Panel3.Height = 50000
+        Panel3.Height = 32767
         MessageRect = New Rect
         GetWindowRect(appWin, MainRect)
         chatRect = New Rect
@@ -270,11 +270,11 @@ Public Class Form1
             ' The height comes from the rect read before the move just above, so a scroll takes
             ' effect on the following tick.
             Panel2.Top = -(MessageRect.Bottom - MessageRect.Top) + TabControl2.Top - (TabControl1.Height - 150)
-            Panel2.Height = 50000
+            Panel2.Height = 32767
             MainRect = New Rect
             GetWindowRect(chatWin, chatRect)
             Panel3.Top = -(chatRect.Bottom - chatRect.Top) + TabControl2.Top - (TabControl1.Height - 150)
-            Panel3.Height = 50000
+            Panel3.Height = 32767
             MessageRect = New Rect
             GetWindowRect(appWin, MainRect)
             chatRect = New Rect
