@@ -62,4 +62,40 @@ Public Class Form1Tests
         form.Close()
         Assert.True(client.WaitForExit(5000))
     End Sub
+
+    <Fact>
+    Public Sub HomeNavigatesWebpage()
+        Dim form As New Form1
+        form.Show()
+        form.TabControl2.SelectedTab = form.TabPage9
+        Pump(200)
+        Dim loaded As Uri = Nothing
+        AddHandler form.WebBrowser1.DocumentCompleted, Sub(sender, e) loaded = e.Url
+        form.Button1.PerformClick()
+        Pump(200)
+        Assert.Equal(New Uri("http://www.tomenet.eu/"), loaded)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NextSearchesMonsterImagesUnlessStillLoading()
+        Dim form As New Form1
+        form.Show()
+        form.TabControl2.SelectedTab = form.TabPage10
+        Pump(200)
+        Dim searches = {"Moss+crawler", "Lantern+beetle", "Brann,+the+Bog+Witch", "Pale+owl"}.Select(Function(name) "https://privatelee.com/images/?q=" & name)
+        Dim navigated As New List(Of String)
+        AddHandler form.WebBrowser2.Navigating, Sub(sender, e) navigated.Add(e.Url.AbsoluteUri)
+        form.Button2.PerformClick()
+        Assert.Contains(navigated.Single(), searches)
+        form.Button2.PerformClick()
+        Assert.False(form.Panel9.Enabled)
+        Assert.Single(navigated)
+        Pump(200)
+        form.Button2.PerformClick()
+        Assert.Equal(2, navigated.Count)
+        Assert.Contains(navigated(1), searches)
+        Assert.True(form.Panel9.Enabled)
+        form.Close()
+    End Sub
 End Class
