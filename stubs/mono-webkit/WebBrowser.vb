@@ -43,7 +43,7 @@ Public Class WebBrowser
         Public Property TypeName As String Implements IRemotingTypeInfo.TypeName
 
         Public Function CanCastTo(toType As Type, o As Object) As Boolean Implements IRemotingTypeInfo.CanCastTo
-            Return toType.IsAssignableFrom(GetType(WebBrowser)) OrElse toType Is GetType(IWebBrowser) OrElse toType Is GetType(INavigation)
+            Return toType Is GetType(IWebBrowser) OrElse toType Is GetType(INavigation)
         End Function
 
         Public Overrides Function Invoke(message As IMessage) As IMessage
