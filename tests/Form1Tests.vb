@@ -25,7 +25,7 @@ Public Class Form1Tests
     Public Sub StartKillsLeftoverClientWritesBrowserEmulationAndReadsMonsters()
         Const EmulationKey = "Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION\"
         Dim valueName = Process.GetCurrentProcess.ProcessName & ".exe"
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(EmulationKey).DeleteValue(valueName, False)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(EmulationKey, False)
         Dim leftover = StartClient()
         Dim form As New Form1
         form.Show()
