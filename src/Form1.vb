@@ -113,7 +113,12 @@ Public Class Form1
         ' Continue Do restarts the scan from the first process after every match. The loop ends
         ' only on a pass where no process has a known title or any other non-empty title.
         Do
-            p.WaitForInputIdle()
+            ' A window closed below can end the client. WaitForInputIdle then throws, and the scan
+            ' goes on without waiting.
+            Try
+                p.WaitForInputIdle()
+            Catch ex As InvalidOperationException
+            End Try
             For Each proc As Process In Process.GetProcessesByName("TomeNET")
                 If proc.MainWindowTitle <> "Game messages" Then
                 Else
