@@ -120,8 +120,7 @@ Public Class Form1
             Catch ex As InvalidOperationException
             End Try
             For Each proc As Process In Process.GetProcessesByName("TomeNET")
-                If proc.MainWindowTitle <> "Game messages" Then
-                Else
+                If proc.MainWindowTitle = "Game messages" Then
                     proc.WaitForInputIdle()
                     msgWin = proc.MainWindowHandle
                     SetParent(msgWin, Panel2.Handle)
@@ -130,8 +129,7 @@ Public Class Form1
                     Continue Do
                 End If
 
-                If proc.MainWindowTitle <> "Chat" Then
-                Else
+                If proc.MainWindowTitle = "Chat" Then
                     proc.WaitForInputIdle()
                     chatWin = proc.MainWindowHandle
                     SetParent(chatWin, Panel3.Handle)
@@ -140,8 +138,7 @@ Public Class Form1
                     Continue Do
                 End If
 
-                If proc.MainWindowTitle <> "Equipment" Then
-                Else
+                If proc.MainWindowTitle = "Equipment" Then
                     proc.WaitForInputIdle()
                     equipWin = proc.MainWindowHandle
                     proc.WaitForInputIdle()
@@ -154,8 +151,7 @@ Public Class Form1
                     Continue Do
                 End If
 
-                If proc.MainWindowTitle <> "Inventory" Then
-                Else
+                If proc.MainWindowTitle = "Inventory" Then
                     proc.WaitForInputIdle()
                     invWin = proc.MainWindowHandle
                     proc.WaitForInputIdle()
@@ -166,8 +162,7 @@ Public Class Form1
                     Continue Do
                 End If
 
-                If proc.MainWindowTitle <> "Term-7" Then
-                Else
+                If proc.MainWindowTitle = "Term-7" Then
                     proc.WaitForInputIdle()
                     lagWin = proc.MainWindowHandle
                     proc.WaitForInputIdle()
@@ -178,8 +173,7 @@ Public Class Form1
                     Continue Do
                 End If
 
-                If proc.MainWindowTitle <> "Term-6" Then
-                Else
+                If proc.MainWindowTitle = "Term-6" Then
                     proc.WaitForInputIdle()
                     graphWin = proc.MainWindowHandle
                     proc.WaitForInputIdle()
@@ -190,8 +184,7 @@ Public Class Form1
                     Continue Do
                 End If
 
-                If proc.MainWindowTitle <> "Character overview" Then
-                Else
+                If proc.MainWindowTitle = "Character overview" Then
                     proc.WaitForInputIdle()
                     charWin = proc.MainWindowHandle
                     proc.WaitForInputIdle()
@@ -288,9 +281,8 @@ Public Class Form1
             currentf = GetForegroundWindow()
             ' Focus goes to the game only when one of our own containers is in front. A new panel
             ' or tab page has to be added to this list too.
-            If currentf <> Me.Handle AndAlso currentf <> Panel1.Handle AndAlso currentf <> Panel2.Handle AndAlso currentf <> Panel3.Handle AndAlso currentf <> Panel4.Handle AndAlso currentf <> Panel5.Handle AndAlso currentf <> Panel6.Handle AndAlso currentf <> Panel7.Handle AndAlso currentf <> Panel8.Handle AndAlso currentf <> TabControl1.Handle AndAlso currentf <> TabControl2.Handle _
-                AndAlso currentf <> TabPage1.Handle AndAlso currentf <> TabPage2.Handle AndAlso currentf <> TabPage3.Handle AndAlso currentf <> TabPage4.Handle AndAlso currentf <> TabPage5.Handle AndAlso currentf <> TabPage6.Handle AndAlso currentf <> TabPage7.Handle AndAlso currentf <> TabPage8.Handle Then
-            Else
+            If currentf = Me.Handle OrElse currentf = Panel1.Handle OrElse currentf = Panel2.Handle OrElse currentf = Panel3.Handle OrElse currentf = Panel4.Handle OrElse currentf = Panel5.Handle OrElse currentf = Panel6.Handle OrElse currentf = Panel7.Handle OrElse currentf = Panel8.Handle OrElse currentf = TabControl1.Handle OrElse currentf = TabControl2.Handle _
+                OrElse currentf = TabPage1.Handle OrElse currentf = TabPage2.Handle OrElse currentf = TabPage3.Handle OrElse currentf = TabPage4.Handle OrElse currentf = TabPage5.Handle OrElse currentf = TabPage6.Handle OrElse currentf = TabPage7.Handle OrElse currentf = TabPage8.Handle Then
                 SetForegroundWindow(appWin)
             End If
             WebBrowser2.Height = Me.Height - TabControl1.Bottom
