@@ -308,7 +308,10 @@ Public Class Form1
                     Console.WriteLine(foo(2))
                     ' Keys stay consecutive from "0", which Button2_Click relies on when it picks
                     ' by index.
-                    If Not monsters.ContainsValue(foo(2)) Then : monsters.Add(CStr(mow), foo(2)) : mow = mow + 1 : End If
+                    If Not monsters.ContainsValue(foo(2)) Then
+                        monsters.Add(CStr(mow), foo(2))
+                        mow = mow + 1
+                    End If
                 End If
             End If
             thisline = sr.ReadLine()
@@ -318,7 +321,9 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        If Not WebBrowser1.IsBusy Then : WebBrowser1.Navigate("www.tomenet.eu") : End If
+        If Not WebBrowser1.IsBusy Then
+            WebBrowser1.Navigate("www.tomenet.eu")
+        End If
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
