@@ -60,10 +60,10 @@ Public Class Form1
     End Function
 
     <DllImport("user32.dll")>
-    Public Shared Function GetWindowRect(ByVal hwnd As IntPtr, ByRef rectangle As RECT) As Boolean
+    Public Shared Function GetWindowRect(ByVal hwnd As IntPtr, ByRef rectangle As Rect) As Boolean
     End Function
 
-    <System.Runtime.InteropServices.DllImport("user32.dll")>
+    <DllImport("user32.dll")>
     Public Shared Function SetForegroundWindow(ByVal hWnd As IntPtr) As Boolean
     End Function
 
@@ -230,9 +230,9 @@ Public Class Form1
         MoveWindow(webWin, 0, 0, Me.Width, Me.Height, True)
         GetWindowRect(msgWin, MessageRect)
         VScrollBar1.AllowDrop = True
-        VScrollBar1.maximum = 40
-        VScrollBar1.minimum = 0
-        VScrollBar1.value = 30
+        VScrollBar1.Maximum = 40
+        VScrollBar1.Minimum = 0
+        VScrollBar1.Value = 30
     End Sub
 
 
