@@ -295,22 +295,22 @@ Public Class Form1
     ''' skipped. The path is relative to the working directory.
     ''' </summary>
     Private Sub LoadMonsters()
-        Dim mow = 0
+        Dim index = 0
 
 
         Dim sr As New System.IO.StreamReader("lib\game\r_info.txt")
         Dim thisline As String = sr.ReadLine()
         monsters = New Dictionary(Of String, String)
         While Not thisline Is Nothing
-            Dim foo As String() = thisline.Split(":"c)
-            If foo.GetUpperBound(0) > 1 Then
-                If foo(0) = "N" Then
-                    Console.WriteLine(foo(2))
+            Dim fields As String() = thisline.Split(":"c)
+            If fields.GetUpperBound(0) > 1 Then
+                If fields(0) = "N" Then
+                    Console.WriteLine(fields(2))
                     ' Keys stay consecutive from "0", which Button2_Click relies on when it picks
                     ' by index.
-                    If Not monsters.ContainsValue(foo(2)) Then
-                        monsters.Add(CStr(mow), foo(2))
-                        mow = mow + 1
+                    If Not monsters.ContainsValue(fields(2)) Then
+                        monsters.Add(CStr(index), fields(2))
+                        index = index + 1
                     End If
                 End If
             End If
@@ -332,10 +332,10 @@ Public Class Form1
         Else
             ' Rnd() is below 1, so the index lies in 0..Count-1. For example Count 500 gives
             ' 0..499. If the file had no N lines, key "0" is missing and this lookup throws.
-            Dim url As String = monsters(CStr(CInt(Int(Rnd() * monsters.Count))))
+            Dim monster As String = monsters(CStr(CInt(Int(Rnd() * monsters.Count))))
             ' Spaces become '+' so the name fits the query string.
-            url = url.Replace(" ", "+")
-            WebBrowser2.Navigate("https://privatelee.com/images/?q=" + url)
+            monster = monster.Replace(" ", "+")
+            WebBrowser2.Navigate("https://privatelee.com/images/?q=" + monster)
             Me.Panel9.Enabled = True
         End If
     End Sub
