@@ -236,7 +236,7 @@ Public Class Form1
     End Sub
 
 
-    Public Sub FormClose(sender As Object, e As EventArgs) Handles Me.FormClosing
+    Public Sub Form1_FormClosing(sender As Object, e As EventArgs) Handles Me.FormClosing
         ' Killing every TomeNET process also closes the windows docked in the panels.
         For Each proc As Process In Process.GetProcessesByName("TomeNET")
             proc.Kill()
